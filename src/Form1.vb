@@ -283,13 +283,13 @@ Public Class Form1
 
         ' The axis with the larger distance is walked cell by cell, start and end inclusive; ties
         ' walk y. The other axis moves one cell each time the accumulated distance exceeds the
-        ' walked distance, and the accumulator then restarts at 0.
+        ' walked distance, which is then taken off the accumulator, so the line ends at the end cell.
         If (dx > dy) Then
             For loopX = x1 To x2 Step sx
                 loopC += dy
                 If (loopC > dx) Then
                     loopY += sy
-                    loopC = 0
+                    loopC -= dx
                 End If
 
                 If (button = MouseButtons.Left) Then
@@ -303,7 +303,7 @@ Public Class Form1
                 loopC += dx
                 If (loopC > dy) Then
                     loopX += sx
-                    loopC = 0
+                    loopC -= dy
                 End If
 
                 If (button = MouseButtons.Left) Then
