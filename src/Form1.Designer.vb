@@ -677,7 +677,7 @@ Partial Class Form1
         '
         'EditToolStripMenuItem
         '
-        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ScrollToolStripMenuItem, Me.ToolStripSeparator11, Me.ClearToolStripMenuItem})
+        Me.EditToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.やり直しUToolStripMenuItem, Me.ScrollToolStripMenuItem, Me.ToolStripSeparator11, Me.ClearToolStripMenuItem})
         Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
         Me.EditToolStripMenuItem.Size = New System.Drawing.Size(56, 20)
         Me.EditToolStripMenuItem.Text = "編集(&E)"
@@ -708,7 +708,7 @@ Partial Class Form1
         Me.ScrollLeftToolStripMenuItem.Name = "ScrollLeftToolStripMenuItem"
         Me.ScrollLeftToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
         Me.ScrollLeftToolStripMenuItem.Size = New System.Drawing.Size(222, 22)
-        Me.ScrollLeftToolStripMenuItem.Text = "全体を右へ移動(&L)"
+        Me.ScrollLeftToolStripMenuItem.Text = "全体を左へ移動(&L)"
         '
         'ScrollRightToolStripMenuItem
         '

@@ -871,7 +871,7 @@ Public Class Form1
     '
     ' 'やり直し'メニュー
     '
-    Private Sub UndoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub UndoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles やり直しUToolStripMenuItem.Click
         undo()
     End Sub
 

@@ -145,6 +145,8 @@ Public Class EditorTests
         Assert.Equal({New Point(239, 0)}, LitCells())
         Click(Editor, "ScrollRightToolStripMenuItem")
         Assert.Equal({New Point(0, 0)}, LitCells())
+
+        Assert.Equal("全体を左へ移動(&L)", CType(Part(Editor, "ScrollLeftToolStripMenuItem"), ToolStripItem).Text)
     End Sub
 
     <Fact>
@@ -155,6 +157,21 @@ Public Class EditorTests
         Click(Editor, "ClearToolStripMenuItem")
 
         Assert.Empty(LitCells())
+    End Sub
+
+    <Fact>
+    Public Sub UndoSwapsTheLastActionOutAndBackIn()
+        Dim undo As ToolStripMenuItem = Part(Editor, "やり直しUToolStripMenuItem")
+        Assert.Contains(undo, CType(Part(Editor, "EditToolStripMenuItem"), ToolStripMenuItem).DropDownItems.Cast(Of ToolStripItem)())
+        Assert.Equal(Keys.Control Or Keys.Z, undo.ShortcutKeys)
+
+        Press(MouseButtons.Left, 3, 3)
+        Click(Editor, "ScrollRightToolStripMenuItem")
+
+        Click(Editor, "やり直しUToolStripMenuItem")
+        Assert.Equal({New Point(3, 3)}, LitCells())
+        Click(Editor, "やり直しUToolStripMenuItem")
+        Assert.Equal({New Point(4, 3)}, LitCells())
     End Sub
 
     <Fact>
