@@ -8,13 +8,7 @@ Public Class EditorTests
     Inherits EditorTest
 
     Private Function LitCells() As List(Of Point)
-        Dim cells As New List(Of Point)
-        For x As Integer = 0 To 239
-            For y As Integer = 0 To 7
-                If Cell(Editor, x, y) = 1 Then cells.Add(New Point(x, y))
-            Next
-        Next
-        Return cells
+        Return PatternDataTests.Lit(Part(Editor, "m_PatternData"))
     End Function
 
     Private Function Shown(ByVal x As Integer, ByVal y As Integer) As Color

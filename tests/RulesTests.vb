@@ -12,7 +12,7 @@ Public Class PatternDataTests
         Return data
     End Function
 
-    Private Shared Function Lit(ByVal data As wellarex.PatternData) As List(Of Point)
+    Friend Shared Function Lit(ByVal data As wellarex.PatternData) As List(Of Point)
         Dim cells As New List(Of Point)
         For x As Integer = 0 To data.getWidth() - 1
             For y As Integer = 0 To data.getHeight() - 1
@@ -66,13 +66,7 @@ Public Class CanvusTests
     End Function
 
     Private Function Lit() As List(Of Point)
-        Dim cells As New List(Of Point)
-        For x As Integer = 0 To 9
-            For y As Integer = 0 To 3
-                If m_Data.getPattern(x, y) = 1 Then cells.Add(New Point(x, y))
-            Next
-        Next
-        Return cells
+        Return PatternDataTests.Lit(m_Data)
     End Function
 
     <Fact>
