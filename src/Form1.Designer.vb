@@ -767,7 +767,7 @@ Partial Class Form1
         Me.Label7.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.Label7.Location = New System.Drawing.Point(47, 13)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(39, 12)
+        Me.Label7.Size = New System.Drawing.Size(39, 14)
         Me.Label7.TabIndex = 21
         Me.Label7.Text = "6"
         '
