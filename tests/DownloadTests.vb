@@ -39,12 +39,8 @@ Public Class DownloadTests
 
     <Fact>
     Public Sub TheButtonAndTheMenuSendTheHeaderThenOneByteAColumn()
-        Dim size As TrackBar = Part(Editor, "TrackBar1")
-        Dim speed As TrackBar = Part(Editor, "TrackBar2")
-        size.Value = 1
-        Raise(size, "Scroll", EventArgs.Empty)
-        speed.Value = 100
-        Raise(speed, "Scroll", EventArgs.Empty)
+        Slide("TrackBar1", 1)
+        Slide("TrackBar2", 100)
         CType(Part(Editor, "RadioButton2"), RadioButton).PerformClick()
         For Each c As Point In {New Point(0, 0), New Point(0, 7), New Point(3, 1), New Point(7, 7), New Point(8, 0)}
             Press(MouseButtons.Left, c.X, c.Y)

@@ -141,6 +141,12 @@ Public MustInherit Class EditorTest
         Mouse(Editor, "MouseUp", button, P(x), P(y))
     End Sub
 
+    ''' <summary>A slider moved to value, with the Scroll event its move raises.</summary>
+    Protected Sub Slide(ByVal trackBar As String, ByVal value As Integer)
+        CType(Part(Editor, trackBar), TrackBar).Value = value
+        Raise(Part(Editor, trackBar), "Scroll", EventArgs.Empty)
+    End Sub
+
     Protected Function CloseEditor(ByVal answer As DialogResult) As List(Of String)
         Return Run(Sub() Editor.Close(), answer)
     End Function

@@ -15,11 +15,11 @@ Public Class EditorTests
         Return CType(CType(Part(Editor, "PictureBox1"), PictureBox).Image, Bitmap).GetPixel(P(x), P(y))
     End Function
 
-    Private Function SaveDialogAnswer(ByVal fileName As String) As Action(Of Form)
-        Return Sub(f As Form) PickFile(Part(Editor, "SaveFileDialog1"), fileName)
+    Private Function FileDialogAnswer(ByVal dialog As String, ByVal fileName As String) As Action(Of Form)
+        Return Sub(f As Form) PickFile(Part(Editor, dialog), fileName)
     End Function
 
-    ''' <summary>Types a file's full path into the open file dialog and presses its open/save button.</summary>
+    ''' <summary>Types a file's full path into the file dialog and presses its open/save button.</summary>
     Private Shared Sub PickFile(ByVal dialog As FileDialog, ByVal fileName As String)
         CType(Part(dialog, "fileNameComboBox"), ComboBox).Text = fileName
         CType(Part(dialog, "openSaveButton"), Button).PerformClick()
@@ -83,7 +83,7 @@ Public Class EditorTests
     <Fact>
     Public Sub NewClearsTheGridAndTheFileName()
         File.WriteAllText("a.ptn", "gartatix.edu rakuhoku campus workshop2008.8 v1" & vbLf & New String("1"c, 1920))
-        Run(Sub() Click(Editor, "OpenToolStripMenuItem"), Sub(f) PickFile(Part(Editor, "OpenFileDialog1"), Path.Combine(WorkDir, "a.ptn")))
+        Run(Sub() Click(Editor, "OpenToolStripMenuItem"), FileDialogAnswer("OpenFileDialog1", Path.Combine(WorkDir, "a.ptn")))
         Assert.Equal(1920, LitCells().Count)
 
         Click(Editor, "NewToolStripMenuItem")
@@ -97,7 +97,7 @@ Public Class EditorTests
         Dim fileName As String = Path.Combine(WorkDir, "b.ptn")
         Press(MouseButtons.Left, 0, 1)
 
-        Run(Sub() Click(Editor, "SaveToolStripMenuItem"), SaveDialogAnswer(fileName))
+        Run(Sub() Click(Editor, "SaveToolStripMenuItem"), FileDialogAnswer("SaveFileDialog1", fileName))
         Dim lines As String() = File.ReadAllLines(fileName)
         Assert.Equal("gartatix.edu rakuhoku campus workshop2008.8 v1", lines(0))
         Assert.Equal("01000000" & New String("0"c, 1912), lines(1))
@@ -112,16 +112,15 @@ Public Class EditorTests
     Public Sub OpenReadsASavedFileAndRefusesAForeignOne()
         Dim fileName As String = Path.Combine(WorkDir, "c.ptn")
         Press(MouseButtons.Left, 239, 7)
-        Run(Sub() Click(Editor, "SaveAsToolStripMenuItem"), SaveDialogAnswer(fileName))
+        Run(Sub() Click(Editor, "SaveAsToolStripMenuItem"), FileDialogAnswer("SaveFileDialog1", fileName))
         Click(Editor, "NewToolStripMenuItem")
 
-        Run(Sub() Click(Editor, "OpenToolStripMenuItem"), Sub(f) PickFile(Part(Editor, "OpenFileDialog1"), fileName))
+        Run(Sub() Click(Editor, "OpenToolStripMenuItem"), FileDialogAnswer("OpenFileDialog1", fileName))
         Assert.Equal({New Point(239, 7)}, LitCells())
         Assert.Equal(fileName & " - パターンエディタ GARTATIX WORKSHOP 2008.8", Editor.Text)
 
         File.WriteAllText("foreign.ptn", "something else" & vbLf & New String("0"c, 1920))
-        Dim messages As List(Of String) = Run(Sub() Click(Editor, "OpenToolStripMenuItem"),
-                                              Sub(f) PickFile(Part(Editor, "OpenFileDialog1"), Path.Combine(WorkDir, "foreign.ptn")))
+        Dim messages As List(Of String) = Run(Sub() Click(Editor, "OpenToolStripMenuItem"), FileDialogAnswer("OpenFileDialog1", Path.Combine(WorkDir, "foreign.ptn")))
         Assert.Equal({"このファイルはKCG WORKSHOPパターンファイルではありません。"}, messages)
         Assert.Equal({New Point(239, 7)}, LitCells())
         Assert.Equal(fileName & " - パターンエディタ GARTATIX WORKSHOP 2008.8", Editor.Text)
@@ -170,13 +169,8 @@ Public Class EditorTests
 
     <Fact>
     Public Sub TheSlidersShowTheirValuesAndTheSizeSetsTheGridsWidth()
-        Dim size As TrackBar = Part(Editor, "TrackBar1")
-        Dim speed As TrackBar = Part(Editor, "TrackBar2")
-
-        size.Value = 3
-        Raise(size, "Scroll", EventArgs.Empty)
-        speed.Value = 100
-        Raise(speed, "Scroll", EventArgs.Empty)
+        Slide("TrackBar1", 3)
+        Slide("TrackBar2", 100)
 
         Assert.Equal("3", CType(Part(Editor, "Label7"), Label).Text)
         Assert.Equal(3 * 8 * 14, CType(Part(Editor, "PictureBox1"), PictureBox).Width)
