@@ -39,23 +39,26 @@ Public Class DownloadTests
 
     <Fact>
     Public Sub TheButtonAndTheMenuSendTheHeaderThenOneByteAColumn()
-        Slide("TrackBar1", 1)
-        Slide("TrackBar2", 100)
-        CType(Part(Editor, "RadioButton2"), RadioButton).PerformClick()
-        For Each c As Point In {New Point(0, 0), New Point(0, 7), New Point(3, 1), New Point(7, 7), New Point(8, 0)}
-            Press(MouseButtons.Left, c.X, c.Y)
-        Next
-        ' Mode 1 (スクロール), 256 - 100, 8 columns, five zeros, then columns 0 to 7, row 0 in bit 7.
-        Dim sent As Byte() = {1, 156, 8, 0, 0, 0, 0, 0, &H81, 0, 0, &H40, 0, 0, 0, 1}
+        OnWindowThread(
+            Sub()
+                Slide("TrackBar1", 1)
+                Slide("TrackBar2", 100)
+                CType(Part(Editor, "RadioButton2"), RadioButton).PerformClick()
+                For Each c As Point In {New Point(0, 0), New Point(0, 7), New Point(3, 1), New Point(7, 7), New Point(8, 0)}
+                    Press(MouseButtons.Left, c.X, c.Y)
+                Next
+                ' Mode 1 (スクロール), 256 - 100, 8 columns, five zeros, then columns 0 to 7, row 0 in bit 7.
+                Dim sent As Byte() = {1, 156, 8, 0, 0, 0, 0, 0, &H81, 0, 0, &H40, 0, 0, 0, 1}
 
-        Assert.Equal({"転送終了しました。"}, Run(Sub() CType(Part(Editor, "Button1"), Button).PerformClick()))
-        Assert.Equal(sent, Received(16))
-        Assert.Equal(String.Join(vbCrLf, {"download", "0:1", "1:9C", "2:8", "3:0", "4:0", "5:0", "6:0", "7:0",
-                                          "8:81", "9:0", "10:0", "11:40", "12:0", "13:0", "14:0", "15:1", ""}),
-                     DefaultForm("Form2").Controls("TextBox1").Text)
+                Assert.Equal({"転送終了しました。"}, Run(Sub() CType(Part(Editor, "Button1"), Button).PerformClick()))
+                Assert.Equal(sent, Received(16))
+                Assert.Equal(String.Join(vbCrLf, {"download", "0:1", "1:9C", "2:8", "3:0", "4:0", "5:0", "6:0", "7:0",
+                                                  "8:81", "9:0", "10:0", "11:40", "12:0", "13:0", "14:0", "15:1", ""}),
+                             DefaultForm("Form2").Controls("TextBox1").Text)
 
-        Assert.Equal({"転送終了しました"}, Run(Sub() Click(Editor, "DownloadToolStripMenuItem")))
-        Assert.Equal(sent.Concat(sent), Received(32))
+                Assert.Equal({"転送終了しました"}, Run(Sub() Click(Editor, "DownloadToolStripMenuItem")))
+                Assert.Equal(sent.Concat(sent), Received(32))
+            End Sub)
     End Sub
 
     Public Overrides Sub Dispose()

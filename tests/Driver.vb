@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Reflection
+Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -10,6 +11,45 @@ Imports System.Reflection
 Friend Module Driver
 
     Const ANY As BindingFlags = BindingFlags.Instance Or BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    Private ReadOnly m_WindowWork As New Concurrent.BlockingCollection(Of Action)()
+    Private ReadOnly m_WindowThread As Thread = StartWindowThread()
+
+    Private Function StartWindowThread() As Thread
+        Dim t As New Thread(Sub()
+                                For Each work As Action In m_WindowWork.GetConsumingEnumerable()
+                                    work()
+                                Next
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>
+    ''' Runs action on the one thread that makes and drives every window of the tests, as the
+    ''' program has one: Mono's Windows Forms hang or crash when windows are used from several threads.
+    ''' </summary>
+    Sub OnWindowThread(ByVal action As Action)
+        If Thread.CurrentThread Is m_WindowThread Then
+            action()
+            Return
+        End If
+        Dim failure As Runtime.ExceptionServices.ExceptionDispatchInfo = Nothing
+        Using done As New ManualResetEventSlim()
+            m_WindowWork.Add(Sub()
+                                 Try
+                                     action()
+                                 Catch ex As Exception
+                                     failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                                 End Try
+                                 done.Set()
+                             End Sub)
+            done.Wait()
+        End Using
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
 
     ''' <summary>A control, field or property of target, by name.</summary>
     Function Part(ByVal target As Object, ByVal name As String) As Object
@@ -56,7 +96,7 @@ Friend Module Driver
         Dim texts As New List(Of String)
         Dim handled As New List(Of Form)
         Dim nextDialog As Integer = 0
-        Dim timer As New Timer()
+        Dim timer As New Windows.Forms.Timer()
         Dim failure As Exception = Nothing
 
         timer.Interval = 50
@@ -126,8 +166,10 @@ Public MustInherit Class EditorTest
     End Sub
 
     Protected Sub StartEditor()
-        Editor = New wellarex.Form1()
-        StartMessages = Run(Sub() Editor.Show())
+        OnWindowThread(Sub()
+                           Editor = New wellarex.Form1()
+                           StartMessages = Run(Sub() Editor.Show())
+                       End Sub)
     End Sub
 
     ''' <summary>The pixel at the middle of a cell.</summary>
@@ -152,9 +194,11 @@ Public MustInherit Class EditorTest
     End Function
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
-        If Editor IsNot Nothing AndAlso Not Editor.IsDisposed Then
-            CloseEditor(DialogResult.OK)
-        End If
+        OnWindowThread(Sub()
+                           If Editor IsNot Nothing AndAlso Not Editor.IsDisposed Then
+                               CloseEditor(DialogResult.OK)
+                           End If
+                       End Sub)
         Environment.CurrentDirectory = m_OldDirectory
         Directory.Delete(WorkDir, True)
     End Sub

@@ -59,7 +59,9 @@ End Class
 Public Class CanvusTests
 
     Private ReadOnly m_Data As New wellarex.PatternData(10, 4)
-    Private ReadOnly m_Canvus As New wellarex.Canvus(Graphics.FromImage(New Bitmap(140, 56)), m_Data, 14, 14)
+    ' Kept here, as Form1 keeps it in its PictureBox: a bitmap that is collected frees the pixels that the Graphics draws in.
+    Private ReadOnly m_Image As New Bitmap(140, 56)
+    Private ReadOnly m_Canvus As New wellarex.Canvus(Graphics.FromImage(m_Image), m_Data, 14, 14)
 
     Private Shared Function P(ByVal cell As Integer) As Integer
         Return cell * 14 + 7
