@@ -133,6 +133,8 @@ Public Class Form1
             PictureBox1.Refresh()
 
         End If
+
+        myGr.Dispose()
     End Sub
 
     '
@@ -144,6 +146,7 @@ Public Class Form1
 
         ' Moves without a button are ignored, so mm_old_x/y hold only the last drag position.
         If e.Button = MouseButtons.None Then
+            myGr.Dispose()
             Exit Sub
         End If
 
@@ -187,6 +190,8 @@ Public Class Form1
             PictureBox1.Refresh()
 
         End If
+
+        myGr.Dispose()
     End Sub
 
     '
@@ -504,6 +509,10 @@ Public Class Form1
                 port.Close()
             End If
         Catch exp
+            ' A port left open by a failed write would refuse the next name change.
+            If (port.IsOpen = True) Then
+                port.Close()
+            End If
             MsgBox("通信ポート「" & port.PortName & "」で通信を開始できませんでした。" & vbCrLf & _
                       "通信ポートが使用中か，ポートの設定が正しくない可能性があります。" & vbCrLf & _
                       vbCrLf & _
@@ -545,6 +554,9 @@ Public Class Form1
 
             fileStream.Close()
         Catch exp
+            If (fileStream IsNot Nothing) Then
+                fileStream.Close()
+            End If
             MsgBox(exp.Message, MsgBoxStyle.OkOnly, FORM_CAPTION)
             Exit Sub
         End Try
@@ -577,9 +589,6 @@ Public Class Form1
                 Exit Sub
             End If
 
-            m_FileName = fileName
-            setFormCaption()
-
             For loopX = 0 To m_PatternData.getWidth() - 1
                 For loopY = 0 To m_PatternData.getHeight() - 1
                     readChar = fileStream.Read()
@@ -593,9 +602,18 @@ Public Class Form1
                 Next
             Next
 
+            m_FileName = fileName
+            setFormCaption()
+
             fileStream.Close()
 
         Catch exp
+            ' A file that ends early or fails to read gets back the grid saved before it was
+            ' opened, and the file name stays as it was.
+            m_PatternData.duplicatePattern(m_PatternDataUndobuf)
+            If (fileStream IsNot Nothing) Then
+                fileStream.Close()
+            End If
             MsgBox(exp.Message, MsgBoxStyle.OkOnly, FORM_CAPTION)
             Exit Sub
         End Try
@@ -633,6 +651,10 @@ Public Class Form1
             fileStream.Close()
 
         Catch exp
+            ' A reader left open would keep saveSettingFile from writing the file at close.
+            If (fileStream IsNot Nothing) Then
+                fileStream.Close()
+            End If
             ' つぎにファイルを読み込まれたときにファイルが存在する場合に備えて，デフォルト設定です
             m_ComPort.PortName = "COM1"
             m_ComPort.BaudRate = 9600
@@ -661,6 +683,9 @@ Public Class Form1
 
             fileStream.Close()
         Catch exp
+            If (fileStream IsNot Nothing) Then
+                fileStream.Close()
+            End If
             ' Save failures are dropped silently, and closing still goes ahead.
             Exit Sub
         End Try

@@ -60,6 +60,13 @@ Public Class EditorTests
                 Assert.Equal(11, cells.Count)
                 Assert.Equal(New Point(10, 0), cells(0))
                 Assert.Equal(New Point(20, 5), cells(10))
+
+                ' A diagonal move from (0, 1) to (3, 4) steps one column each row.
+                Click(Editor, "ClearToolStripMenuItem")
+                Mouse(Editor, "MouseDown", MouseButtons.Left, P(0), P(1))
+                Mouse(Editor, "MouseMove", MouseButtons.Left, P(3), P(4))
+                Mouse(Editor, "MouseUp", MouseButtons.Left, P(3), P(4))
+                Assert.Equal({New Point(0, 1), New Point(1, 2), New Point(2, 3), New Point(3, 4)}, LitCells())
             End Sub)
     End Sub
 
@@ -314,6 +321,15 @@ Public Class SettingsTests
                 File.WriteAllLines("patterneditor.ini", {"gartatix.edu rakuhoku campus workshop2008.8 conf v1", "[PORT_NAME]", "/dev/ttyACM3"})
                 StartEditor()
                 Assert.Equal("/dev/ttyACM3", CType(Part(Editor, "m_ComPort"), IO.Ports.SerialPort).PortName)
+                CloseEditor(DialogResult.OK)
+
+                ' A file without the port's name starts on COM1 and is written anew at close.
+                File.WriteAllLines("patterneditor.ini", {"gartatix.edu rakuhoku campus workshop2008.8 conf v1", "[PORT_NAME]"})
+                StartEditor()
+                Assert.Equal("COM1", CType(Part(Editor, "m_ComPort"), IO.Ports.SerialPort).PortName)
+                CloseEditor(DialogResult.OK)
+                Assert.Equal({"gartatix.edu rakuhoku campus workshop2008.8 conf v1", "[PORT_NAME]", "COM1"},
+                             File.ReadAllLines("patterneditor.ini"))
             End Sub)
     End Sub
 
