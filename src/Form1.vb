@@ -99,8 +99,6 @@ Public Class Form1
     '
     Private Sub PictureBox1_MouseDown(ByVal sender As System.Object, _
                                       ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
-        Dim myGr As Graphics = Graphics.FromImage(PictureBox1.Image)
-
         m_mousedown_point.X = e.X
         m_mousedown_point.Y = e.Y
 
@@ -133,8 +131,6 @@ Public Class Form1
             PictureBox1.Refresh()
 
         End If
-
-        myGr.Dispose()
     End Sub
 
     '
@@ -142,11 +138,8 @@ Public Class Form1
     '
     Private Sub PictureBox1_MouseMove(ByVal sender As System.Object, _
                                       ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
-        Dim myGr As Graphics = Graphics.FromImage(PictureBox1.Image)
-
         ' Moves without a button are ignored, so mm_old_x/y hold only the last drag position.
         If e.Button = MouseButtons.None Then
-            myGr.Dispose()
             Exit Sub
         End If
 
@@ -190,8 +183,6 @@ Public Class Form1
             PictureBox1.Refresh()
 
         End If
-
-        myGr.Dispose()
     End Sub
 
     '
