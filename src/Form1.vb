@@ -11,12 +11,11 @@ Public Class Form1
     ' 定数
     '
 
-    Const PATTERN_WIDTH As Integer = 480 / 2
     ''' <summary>
-    ''' These evaluate to 240 columns (480 / 2) and 8 rows (64 / 8). Each cell is drawn 14 px square
-    ''' throughout this form.
+    ''' 240 columns and 8 rows. Each cell is drawn 14 px square throughout this form.
     ''' </summary>
-    Const PATTERN_HEIGHT As Integer = 64 / 8
+    Const PATTERN_WIDTH As Integer = 240
+    Const PATTERN_HEIGHT As Integer = 8
 
     ''' <summary>
     ''' This is a relative path, so it is read at load and written on close in the process's current
@@ -66,8 +65,7 @@ Public Class Form1
 
         ' Canvus 作成
         PictureBox1.Width = PATTERN_WIDTH * 14
-        ' 112 px = 8 rows × 14 px.
-        PictureBox1.Height = 2 * 8 * 7
+        PictureBox1.Height = PATTERN_HEIGHT * 14
 
         PictureBox3.Left = PictureBox1.Left
         PictureBox3.Top = PictureBox1.Bottom
@@ -399,7 +397,7 @@ Public Class Form1
             Me.Text = Me.Text + "*"
         End If
 
-        Me.Text = Me.Text + " - パターンエディタ GARTATIX WORKSHOP 2008.8"
+        Me.Text = Me.Text + " - " + FORM_CAPTION
     End Sub
 
     '
