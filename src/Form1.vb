@@ -121,7 +121,7 @@ Public Class Form1
         ElseIf (RadioButton3.Checked = True) Then
 
             ' 描画モード中
-            putDotAtPicturebox(e.X, e.Y, CInt(e.Button))
+            putDotAtPicturebox(e.X, e.Y, e.Button)
 
             mm_old_x = e.X
             mm_old_y = e.Y
@@ -145,12 +145,12 @@ Public Class Form1
 
         ' AutoScrollPosition reads back as negative offsets but is set with positive ones, hence
         ' the sign flips. Dragging past either visible edge scrolls by one 14 px cell.
-        If e.X > (-1 * p.X) + (Panel1.Width) Then
-            p.X = (-1 * p.X) + (14)
+        If e.X > -p.X + Panel1.Width Then
+            p.X = -p.X + 14
             Panel1.AutoScrollPosition = p
         End If
-        If e.X < (-1 * p.X) + (0) Then
-            p.X = (-1 * p.X) - (14)
+        If e.X < -p.X Then
+            p.X = -p.X - 14
             Panel1.AutoScrollPosition = p
         End If
 
@@ -173,7 +173,7 @@ Public Class Form1
 
             ' Joining from the previous pointer position keeps fast drags from leaving gaps
             ' between sampled points.
-            drawLineAtPicturebox(mm_old_x, mm_old_y, e.X, e.Y, CInt(e.Button))
+            drawLineAtPicturebox(mm_old_x, mm_old_y, e.X, e.Y, e.Button)
 
             mm_old_x = e.X
             mm_old_y = e.Y
